@@ -233,7 +233,7 @@ Public Class Form1
             Dim ts As TabStatus
             ts = New TabStatus
             ts.tab = tb
-            ts.lv = lv
+            ts.TabListView = lv
             ts.hive = hive
             ts.regsubkeyname = regsubkeyname
             ts.changed = False
@@ -338,7 +338,7 @@ Public Class Form1
             ' The Other tab saves straight from its controls, so no list, hive or key name is
             ' needed.
             ts.tab = Nothing
-            ts.lv = Nothing
+            ts.TabListView = Nothing
             ts.hive = Nothing
             ts.regsubkeyname = Nothing
             ts.changed = False
@@ -598,7 +598,7 @@ Public Class Form1
                 Next
                 ' 改めて入れる
                 Dim lvItem As ListViewItem
-                For Each lvItem In ts.lv.Items
+                For Each lvItem In ts.TabListView.Items
                     ' SetValue with a String stores REG_SZ, so each entry is written back as a
                     ' plain string.
                     rk.SetValue(lvItem.Text, lvItem.SubItems(1).Text)

@@ -704,8 +704,9 @@ Public Class FormMainWindow
 
             'WshShellのCLSID
             Dim CLSID_WshShell As New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8")
-            ' WshShell is created from its CLSID, so no interop type is constructed with New.
-            Dim wsh As IWshRuntimeLibrary.WshShell = DirectCast(Activator.CreateInstance(Type.GetTypeFromCLSID(CLSID_WshShell)), IWshRuntimeLibrary.WshShell)
+            ' WshShell is created from its ProgID, the same COM class as this CLSID, so no interop
+            ' type is constructed with New.
+            Dim wsh As IWshRuntimeLibrary.WshShell = DirectCast(CreateObject("WScript.Shell"), IWshRuntimeLibrary.WshShell)
             Dim shortcut As IWshRuntimeLibrary.IWshShortcut = CType(wsh.CreateShortcut(LinkPath), IWshRuntimeLibrary.IWshShortcut)
             shortcut.TargetPath = TargetPath
             shortcut.Arguments = strCmdOption
