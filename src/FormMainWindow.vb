@@ -721,8 +721,11 @@ Public Class FormMainWindow
             shortcut.Save()
             ' Released only after Save, because the shortcut object must stay alive until it is
             ' written.
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(shortcut)
-            System.Runtime.InteropServices.Marshal.FinalReleaseComObject(wsh)
+            ' Only a COM object is released; the WScript.Shell stand-in off Windows is none.
+            If System.Runtime.InteropServices.Marshal.IsComObject(wsh) Then
+                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(shortcut)
+                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(wsh)
+            End If
 
             MsgBox(Localizer.Localize(strLinkName & "するためのショートカットを作成しました。", "Create Shortcut has been completed."), MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception

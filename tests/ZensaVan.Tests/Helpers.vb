@@ -10,39 +10,42 @@ Imports System.IO
 Friend Class Modal
     Implements IDisposable
 
-    Private ReadOnly steps As New Queue(Of Func(Of Form, Boolean))
-    Private WithEvents Ticker As New Timer With {.Interval = 50}
-    ''' <summary>The texts of the message boxes answered so far.</summary>
-    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>One expected modal window: which form it is, and what to do with it.</summary>
+    Friend Class Stage
+        Public Match As Func(Of Form, Boolean)
+        Public Act As Action(Of Form)
+    End Class
 
-    Public Sub New(ParamArray actions() As Func(Of Modal, Func(Of Form, Boolean)))
-        For Each a In actions
-            steps.Enqueue(a(Me))
+    ''' <summary>The texts of the message boxes answered since the last Modal was made.</summary>
+    Public Shared ReadOnly Messages As New List(Of String)
+    Private ReadOnly steps As New Queue(Of Stage)
+    Private WithEvents Ticker As New Timer With {.Interval = 50}
+
+    Public Sub New(ParamArray stages() As Stage)
+        Messages.Clear()
+        For Each s In stages
+            steps.Enqueue(s)
         Next
         Ticker.Start()
     End Sub
 
     ''' <summary>Answers the next message box with the given button.</summary>
-    Public Shared Function Answer(result As DialogResult) As Func(Of Modal, Func(Of Form, Boolean))
-        Return Function(m) Function(f)
-                                If f.GetType.Name <> "MessageBoxForm" Then Return False
-                                m.Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                                f.DialogResult = result
-                                Return True
-                            End Function
+    Public Shared Function Answer(result As DialogResult) As Stage
+        Return New Stage With {
+            .Match = Function(f) f.GetType.Name = "MessageBoxForm",
+            .Act = Sub(f)
+                       Messages.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                       f.DialogResult = result
+                   End Sub}
     End Function
 
-    ''' <summary>Acts on the next open dialog of type T.</summary>
-    Public Shared Function Dialog(Of T As Form)(act As Action(Of T)) As Func(Of Modal, Func(Of Form, Boolean))
-        Return Function(m) Function(f)
-                                If Not TypeOf f Is T OrElse Not f.Visible Then Return False
-                                act(DirectCast(f, T))
-                                Return True
-                            End Function
+    ''' <summary>Acts on the next visible form of type T.</summary>
+    Public Shared Function Dialog(Of T As Form)(act As Action(Of T)) As Stage
+        Return New Stage With {.Match = Function(f) TypeOf f Is T AndAlso f.Visible, .Act = Sub(f) act(DirectCast(f, T))}
     End Function
 
     ''' <summary>Fills the add/edit dialog and presses OK.</summary>
-    Public Shared Function Item(name As String, cmdline As String) As Func(Of Modal, Func(Of Form, Boolean))
+    Public Shared Function Item(name As String, cmdline As String) As Stage
         Return Dialog(Of AddEditDialog)(Sub(d)
                                             d.TextBoxName.Text = name
                                             d.TextBoxCmdLine.Text = cmdline
@@ -50,17 +53,13 @@ Friend Class Modal
                                         End Sub)
     End Function
 
-    Public ReadOnly Property Done As Boolean
-        Get
-            Return steps.Count = 0
-        End Get
-    End Property
-
+    ' A step acts after the tick, so that a modal window it opens is answered by the next step
+    ' from within that window's loop (a timer does not tick inside its own handler).
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         If steps.Count = 0 Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
-            If steps.Peek()(f) Then
-                steps.Dequeue()
+            If steps.Peek().Match(f) Then
+                f.BeginInvoke(steps.Dequeue().Act, f)
                 Return
             End If
         Next
@@ -68,7 +67,7 @@ Friend Class Modal
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
-        Assert.True(Done, "a modal window that the test expected did not open")
+        Assert.True(steps.Count = 0, "a modal window that the test expected did not open")
     End Sub
 End Class
 
@@ -109,6 +108,27 @@ Friend Module Host
         Using x = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
             x.WaitForExit(20000)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Right-clicks a point of the control through the X server (xdotool), as a user does, and
+    ''' pumps messages until its context menu is open.
+    ''' </summary>
+    Public Sub RightClick(c As Control, at As Drawing.Point)
+        Dim opened = False
+        Dim onOpened As EventHandler = Sub() opened = True
+        AddHandler c.ContextMenuStrip.Opened, onOpened
+        Application.DoEvents()
+        Dim p = c.PointToScreen(at)
+        Using x = Process.Start(New ProcessStartInfo("xdotool", $"mousemove {p.X} {p.Y} click 3") With {.UseShellExecute = False})
+            Dim deadline = Now.AddSeconds(10)
+            Do Until opened OrElse Now > deadline
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
+        RemoveHandler c.ContextMenuStrip.Opened, onOpened
+        Assert.True(opened, "the context menu did not open")
     End Sub
 
     ''' <summary>Opens a fresh registry key, with no values, and returns it writable.</summary>
