@@ -46,10 +46,10 @@ Public Class ChangeTimeStamp
 
             ' The picker holds whole seconds and the spin box the millisecond part (0-999):
             ' 10:15:30.250 shows as 10:15:30 and 250.
-            dtpCreateFileTime.Value = CreatedDateTime.AddMilliseconds(-CreatedDateTime.Millisecond)
+            dtpCreateFileTime.Value = CreatedDateTime.AddTicks(-(CreatedDateTime.Ticks Mod TimeSpan.TicksPerSecond))
             nudCreateFileTime.Value = CreatedDateTime.Millisecond
 
-            dtpTimeStamp.Value = ModifiedDateTime.AddMilliseconds(-ModifiedDateTime.Millisecond)
+            dtpTimeStamp.Value = ModifiedDateTime.AddTicks(-(ModifiedDateTime.Ticks Mod TimeSpan.TicksPerSecond))
             nudTimeStamp.Value = ModifiedDateTime.Millisecond
 
         Catch ex As Exception

@@ -20,6 +20,8 @@ Friend Class Modal
     Public Shared ReadOnly Messages As New List(Of String)
     Private ReadOnly steps As New Queue(Of Stage)
     Private WithEvents Ticker As New Timer With {.Interval = 50}
+    ''' <summary>What a step threw; its window is closed and the test fails at Dispose.</summary>
+    Private failure As Exception
 
     Public Sub New(ParamArray stages() As Stage)
         Messages.Clear()
@@ -59,7 +61,15 @@ Friend Class Modal
         If steps.Count = 0 Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
             If steps.Peek().Match(f) Then
-                f.BeginInvoke(steps.Dequeue().Act, f)
+                Dim act = steps.Dequeue().Act
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 act(f)
+                                             Catch ex As Exception
+                                                 failure = If(failure, ex)
+                                                 f.Close()
+                                             End Try
+                                         End Sub))
                 Return
             End If
         Next
@@ -67,6 +77,7 @@ Friend Class Modal
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.True(steps.Count = 0, "a modal window that the test expected did not open")
     End Sub
 End Class
