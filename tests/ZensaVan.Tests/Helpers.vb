@@ -96,8 +96,9 @@ Friend Module Host
     End Function
 
     ''' <summary>
-    ''' Runs ZensaVan.exe under mono with the stubs on PATH, presses the given keys (xdotool) in its
-    ''' first visible window, and returns what it wrote on standard error once it has exited.
+    ''' Runs ZensaVan.exe under mono in English with the stubs on PATH, presses the given keys
+    ''' (xdotool), the first in its first visible window, the others wherever the focus then is, and
+    ''' returns what it and the stand-ins wrote on standard error once it has exited.
     ''' </summary>
     Public Function RunExe(args As String, ParamArray keys() As String) As String
         Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & args) With {
@@ -106,8 +107,8 @@ Friend Module Host
         psi.EnvironmentVariables("MELDETRA_LANG") = "EN"
         Using p = Process.Start(psi)
             Dim err = p.StandardError.ReadToEndAsync()
-            For Each k In keys
-                Xdotool("search --sync --onlyvisible --name ZensaVan windowfocus --sync key --delay 200 " & k)
+            For i = 0 To keys.Length - 1
+                Xdotool(If(i = 0, "search --sync --onlyvisible --name ZensaVan windowfocus --sync key ", "key ") & keys(i))
             Next
             Assert.True(p.WaitForExit(30000), "ZensaVan.exe did not exit")
             Return err.Result
