@@ -97,30 +97,39 @@ Friend Module Host
 
     ''' <summary>
     ''' Runs ZensaVan.exe under mono in English with the stubs on PATH, presses the given keys
-    ''' (xdotool), the first in its first visible window, the others wherever the focus then is, and
-    ''' returns what it and the stand-ins wrote on standard error once it has exited.
+    ''' (xdotool), each in the newest visible ZensaVan window, and returns what it and the
+    ''' stand-ins wrote on standard error once it has exited.
     ''' </summary>
     Public Function RunExe(args As String, ParamArray keys() As String) As String
         Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & args) With {
             .UseShellExecute = False, .RedirectStandardError = True}
         psi.EnvironmentVariables("PATH") = StubsDir() & ":" & Environment.GetEnvironmentVariable("PATH")
         psi.EnvironmentVariables("MELDETRA_LANG") = "EN"
+        ' As the README's start command does, lay out the Run keys that Windows always has.
+        Process.Start(New ProcessStartInfo("sh", """" & Path.Combine(StubsDir(), "windows-default-keys.sh") & """") With {.UseShellExecute = False}).WaitForExit()
         Using p = Process.Start(psi)
             Dim err = p.StandardError.ReadToEndAsync()
-            For i = 0 To keys.Length - 1
-                Xdotool(If(i = 0, "search --sync --onlyvisible --name ZensaVan windowfocus --sync key ", "key ") & keys(i))
+            For Each k In keys
+                Threading.Thread.Sleep(1500)
+                Xdotool("windowfocus " & Xdotool("search --sync --onlyvisible --name ZensaVan").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Last)
+                Threading.Thread.Sleep(300)
+                Xdotool("key " & k)
             Next
-            Assert.True(p.WaitForExit(30000), "ZensaVan.exe did not exit")
+            If Not p.WaitForExit(30000) Then
+                p.Kill()
+                Assert.True(False, "ZensaVan.exe did not exit: " & err.Result)
+            End If
             Return err.Result
         End Using
     End Function
 
-    Private Sub Xdotool(args As String)
-        Threading.Thread.Sleep(1000)
-        Using x = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
-            x.WaitForExit(20000)
+    Private Function Xdotool(args As String) As String
+        Using x = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim out = x.StandardOutput.ReadToEndAsync()
+            If Not x.WaitForExit(20000) Then x.Kill()
+            Return out.Result
         End Using
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Right-clicks a point of the control through the X server (xdotool), as a user does, and
