@@ -4,8 +4,8 @@ Imports System.IO
 
 ''' <summary>
 ''' Answers the modal windows that a test opens (MsgBox, ShowDialog), one step at a time: each step
-''' waits until a form it accepts is open, acts on it, and returns True. A WinForms timer ticks
-''' inside the modal loop.
+''' waits until a form it matches is open, then acts on it. A WinForms timer ticks inside the modal
+''' loop.
 ''' </summary>
 Friend Class Modal
     Implements IDisposable
@@ -86,7 +86,7 @@ Friend Module Host
     ''' <summary>ZensaVan.exe, copied beside the tests with libuser32.so and the satellites.</summary>
     Public ReadOnly Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ZensaVan.exe")
 
-    ''' <summary>The repository's stubs folder (Task Manager and System Configuration stand-ins).</summary>
+    ''' <summary>The repository's stubs folder (the stand-ins and the default-keys script).</summary>
     Public Function StubsDir() As String
         Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do Until Directory.Exists(Path.Combine(d.FullName, "stubs"))
