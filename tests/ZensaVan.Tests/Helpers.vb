@@ -86,7 +86,7 @@ Friend Module Host
     ''' <summary>ZensaVan.exe, copied beside the tests with libuser32.so and the satellites.</summary>
     Public ReadOnly Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ZensaVan.exe")
 
-    ''' <summary>The repository's stubs folder (the stand-ins and the default-keys script).</summary>
+    ''' <summary>The repository's stubs folder (the stand-ins and the Windows defaults script).</summary>
     Public Function StubsDir() As String
         Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do Until Directory.Exists(Path.Combine(d.FullName, "stubs"))
@@ -94,6 +94,14 @@ Friend Module Host
         Loop
         Return Path.Combine(d.FullName, "stubs")
     End Function
+
+    ''' <summary>
+    ''' As the README's start command does, lays out what Windows always has: the Run and RunOnce
+    ''' keys and the Desktop folder (stubs/windows-defaults.sh).
+    ''' </summary>
+    Public Sub LayOutWindowsDefaults()
+        Process.Start(New ProcessStartInfo("sh", """" & Path.Combine(StubsDir(), "windows-defaults.sh") & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
 
     ''' <summary>
     ''' Runs ZensaVan.exe under mono in English with the stubs on PATH, presses the given keys
@@ -105,8 +113,7 @@ Friend Module Host
             .UseShellExecute = False, .RedirectStandardError = True}
         psi.EnvironmentVariables("PATH") = StubsDir() & ":" & Environment.GetEnvironmentVariable("PATH")
         psi.EnvironmentVariables("MELDETRA_LANG") = "EN"
-        ' As the README's start command does, lay out the Run keys that Windows always has.
-        Process.Start(New ProcessStartInfo("sh", """" & Path.Combine(StubsDir(), "windows-default-keys.sh") & """") With {.UseShellExecute = False}).WaitForExit()
+        LayOutWindowsDefaults()
         Using p = Process.Start(psi)
             Dim err = p.StandardError.ReadToEndAsync()
             For Each k In keys

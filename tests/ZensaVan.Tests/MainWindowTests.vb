@@ -17,11 +17,7 @@ Public Class MainWindowTests
     Public Sub New()
         Localizer.modeJP = False
         Thread.CurrentThread.CurrentUICulture = New CultureInfo("en")
-        ' Every Windows machine has these keys (stubs/windows-default-keys.sh lays them out).
-        For Each hive In {Registry.LocalMachine, Registry.CurrentUser}
-            hive.CreateSubKey(RunKey).Close()
-            hive.CreateSubKey(OnceKey).Close()
-        Next
+        LayOutWindowsDefaults()
     End Sub
 
     Private Function Open(Optional tab As Integer = 0) As FormMainWindow
@@ -195,7 +191,6 @@ Public Class MainWindowTests
     <Fact>
     Public Sub DesktopShortcutsStartThisProgramWithTheirSwitch()
         Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-        Directory.CreateDirectory(desktop)
         Dim w = Open(4)
         For Each s In {Tuple.Create(w.ButtonShutdownLink, "Shutdown", "/s"), Tuple.Create(w.ButtonRebootLink, "Reboot", "/r"),
                        Tuple.Create(w.ButtonLogoffLink, "Log off", "/l"), Tuple.Create(w.ButtonForceRebootLink, "Reboot Force", "/f")}
