@@ -227,6 +227,7 @@ Public Class Form1
     ''' </summary>
     Private Sub BootRunLoad(ByVal tb As TabPage, ByVal lv As ListView, _
                             ByVal hive As Microsoft.Win32.RegistryKey, ByVal regsubkeyname As String)
+        Dim rk As Microsoft.Win32.RegistryKey = Nothing
         Try
             'レジストリ
             'ステータス
@@ -244,7 +245,6 @@ Public Class Form1
             tb.Tag = ts
             lv.Tag = ts
 
-            Dim rk As Microsoft.Win32.RegistryKey
             rk = hive.OpenSubKey(regsubkeyname)
             ' キーが無ければ項目なし
             If rk Is Nothing Then Exit Sub
@@ -252,16 +252,21 @@ Public Class Form1
             stResult = rk.GetValueNames()
             Dim stValueName As String
             For Each stValueName In stResult
-                ' GetValue expands environment names in REG_EXPAND_SZ values, so the list shows
-                ' the expanded text, and that text is what a later save writes back.
-                Dim strt As String = rk.GetValue(stValueName)
+                ' A binary or multi-string value is no command line: it is not listed, and
+                ' BootRunSave leaves it in the key.
+                If TypeOf rk.GetValue(stValueName) Is Array Then Continue For
+                ' A REG_EXPAND_SZ value is listed as written, with its environment names, and its
+                ' kind is kept in the Tag, so a later save writes it back the same.
+                Dim strt As String = rk.GetValue(stValueName, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames)
                 ' The lists sort ascending, so their order need not match the registry order.
                 Dim lvItem As ListViewItem = lv.Items.Add(stValueName)
                 lvItem.SubItems.Add(strt)
+                lvItem.Tag = rk.GetValueKind(stValueName)
             Next
-            rk.Close()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, Me.Text)
+        Finally
+            If rk IsNot Nothing Then rk.Close()
         End Try
     End Sub
 
@@ -591,17 +596,17 @@ Public Class Form1
                 stResult = rk.GetValueNames()
                 Dim stValueName As String
                 For Each stValueName In stResult
-                    ' Every value in the key is removed and the list is written back in full, so a
-                    ' row deleted in the list disappears, and so does anything another program
-                    ' added to the key after this form loaded.
-                    rk.DeleteValue(stValueName)
+                    ' Every value in the key but a binary or multi-string one is removed and the
+                    ' list is written back in full, so a row deleted in the list disappears, and so
+                    ' does anything another program added to the key after this form loaded.
+                    If Not TypeOf rk.GetValue(stValueName) Is Array Then rk.DeleteValue(stValueName)
                 Next
                 ' 改めて入れる
                 Dim lvItem As ListViewItem
                 For Each lvItem In ts.TabListView.Items
-                    ' SetValue with a String stores REG_SZ, so each entry is written back as a
-                    ' plain string.
-                    rk.SetValue(lvItem.Text, lvItem.SubItems(1).Text)
+                    ' An entry loaded as REG_EXPAND_SZ is written back as one; every other entry is
+                    ' stored as REG_SZ.
+                    rk.SetValue(lvItem.Text, lvItem.SubItems(1).Text, If(lvItem.Tag = Microsoft.Win32.RegistryValueKind.ExpandString, Microsoft.Win32.RegistryValueKind.ExpandString, Microsoft.Win32.RegistryValueKind.String))
                 Next
                 rk.Close()
                 ts.changed = False

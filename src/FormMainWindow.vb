@@ -51,7 +51,7 @@ Public Class FormMainWindow
 
     Private Sub BootRunLoad(tb As TabPage, lv As ListView, hive As RegistryKey, regsubkeyname As String)
         Dim lvi As ListViewItem
-        Dim key As RegistryKey
+        Dim key As RegistryKey = Nothing
         Dim valuenames As String()
         Dim cmdline As String
         Try
@@ -69,15 +69,22 @@ Public Class FormMainWindow
             key = hive.OpenSubKey(regsubkeyname)
             valuenames = key.GetValueNames
             For Each valuename As String In valuenames
-                cmdline = CStr(key.GetValue(valuename))
+                ' A binary or multi-string value is no command line: it is not listed, and
+                ' BootRunSave leaves it in the key.
+                If TypeOf key.GetValue(valuename) Is Array Then Continue For
+                ' An expandable string is listed as written, with its variables, and its kind is
+                ' kept in the Tag for BootRunSave.
+                cmdline = CStr(key.GetValue(valuename, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames))
                 ' Row layout is fixed: the item Text is the value name and SubItems(1) is the
                 ' command line. The edit and save code index column 1 directly.
                 lvi = lv.Items.Add(valuename)
                 lvi.SubItems.Add(cmdline)
+                lvi.Tag = key.GetValueKind(valuename)
             Next
-            key.Close()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, Me.Text)
+        Finally
+            If key IsNot Nothing Then key.Close()
         End Try
     End Sub
 
@@ -421,8 +428,9 @@ Public Class FormMainWindow
     End Sub
 
     ''' <summary>
-    ''' Rewrites the whole key instead of patching it. Every existing value is deleted, then one
-    ''' value is written per list row, so removed or renamed rows disappear from the registry.
+    ''' Rewrites the whole key instead of patching it. Every existing value but the binary and
+    ''' multi-string ones, which are not listed, is deleted, then one value is written per list
+    ''' row, so removed or renamed rows disappear from the registry.
     ''' Returns a boxed Boolean that is True only when a write completed.
     ''' </summary>
     Private Function BootRunSave(tb As TabPage)
@@ -434,11 +442,11 @@ Public Class FormMainWindow
                 Dim key As RegistryKey = st.hive.CreateSubKey(st.regsubkeyname)
                 Dim valuenames As String() = key.GetValueNames
                 For Each valuename As String In valuenames
-                    key.DeleteValue(valuename)
+                    If Not TypeOf key.GetValue(valuename) Is Array Then key.DeleteValue(valuename)
                 Next
 
                 For Each lvi As ListViewItem In st.TabListView.Items
-                    key.SetValue(lvi.Text, lvi.SubItems(1).Text)
+                    key.SetValue(lvi.Text, lvi.SubItems(1).Text, If(lvi.Tag = RegistryValueKind.ExpandString, RegistryValueKind.ExpandString, RegistryValueKind.String))
                 Next
 
                 key.Close()

@@ -58,7 +58,14 @@ Friend Class Modal
     ' A step acts after the tick, so that a modal window it opens is answered by the next step
     ' from within that window's loop (a timer does not tick inside its own handler).
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
-        If steps.Count = 0 Then Return
+        If steps.Count = 0 Then
+            ' A message box that no step expects fails the test, and is closed so as not to hang it.
+            For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm" AndAlso o.Visible AndAlso o.DialogResult = DialogResult.None).ToList
+                failure = If(failure, New Exception("unexpected message box"))
+                f.Close()
+            Next
+            Return
+        End If
         For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse.ToList
             If steps.Peek().Match(f) Then
                 Dim act = steps.Dequeue().Act

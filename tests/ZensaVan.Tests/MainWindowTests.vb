@@ -93,6 +93,28 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub BinaryAndMultiStringValuesAreNotListedAndApplyKeepsThem()
+        Using k = FreshKey(Registry.CurrentUser, RunKey)
+            k.SetValue("Bin", New Byte() {1, 2})
+            k.SetValue("Multi", {"a", "b"})
+            k.SetValue("App", "app.exe")
+        End Using
+        Dim w As FormMainWindow
+        Using New Modal()
+            w = Open(2)
+        End Using
+        Assert.Equal("App", w.ListView_KO_RUN.Items.Cast(Of ListViewItem).Single.Text)
+        Using New Modal(Item("New", "new.exe"))
+            w.ButtonAdd_KO_RUN.PerformClick()
+        End Using
+        Apply(w)
+        Using k = Registry.CurrentUser.OpenSubKey(RunKey)
+            Assert.Equal({"App", "Bin", "Multi", "New"}, k.GetValueNames.OrderBy(Function(n) n))
+            Assert.Equal({CObj(New Byte() {1, 2}), CObj({"a", "b"})}, {k.GetValue("Bin"), k.GetValue("Multi")})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DuplicateNameOrNoSelectionWarnsAndChangesNothing()
         Using k = FreshKey(Registry.LocalMachine, RunKey)
             k.SetValue("A", "a.exe")
