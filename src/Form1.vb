@@ -180,18 +180,12 @@ Public Class Form1
                 Me.Close()
                 Exit Sub
             ElseIf String.Compare(Environment.GetCommandLineArgs(1), "/u", True) = 0 Then
-                ' Rebuilds the command from the third argument on, joining the parts with single
-                ' spaces plus a trailing space. The context menu entry written at 585 comes back
-                ' through here as "/u CMD.EXE /K PUSHD folder".
-                Dim i As Integer
-                Dim newargs As New System.Text.StringBuilder
-                For i = 2 To Environment.GetCommandLineArgs.Count - 1
-                    newargs.Append(Environment.GetCommandLineArgs(i))
-                    newargs.Append(" ")
-                Next
+                ' Takes the command line after the program and "/u" as it was given, quotes
+                ' included. The context menu entry written at 585 comes back through here as
+                ' /u CMD.EXE /K PUSHD "folder".
                 ' Shell starts the command with this process's token and returns at once, so the
                 ' console gets the same rights as this program.
-                Shell(newargs.ToString, AppWinStyle.NormalFocus)
+                Shell(System.Text.RegularExpressions.Regex.Replace(Environment.CommandLine, "^\s*(""[^""]*""|[^\s""])+\s+\S+\s*", ""), AppWinStyle.NormalFocus)
                 Me.Close()
                 Exit Sub
             Else

@@ -66,14 +66,9 @@ Public Class FormStartUp
             Exit Sub
 
         ElseIf System.Environment.GetCommandLineArgs().Count > 1 AndAlso String.Compare(System.Environment.GetCommandLineArgs()(1), "/u", True) = 0 Then
-            Dim sb As New System.Text.StringBuilder
-            ' Arguments after "/u" are joined with single spaces. Shell does not wait for the
-            ' command to finish.
-            For i As Integer = 2 To System.Environment.GetCommandLineArgs().Count - 1
-                sb.Append(System.Environment.GetCommandLineArgs()(i))
-                sb.Append(" ")
-            Next
-            Shell(sb.ToString, AppWinStyle.NormalFocus, False)
+            ' The command line after the program and "/u" is handed on as it was given, quotes
+            ' included. Shell does not wait for the command to finish.
+            Shell(System.Text.RegularExpressions.Regex.Replace(System.Environment.CommandLine, "^\s*(""[^""]*""|[^\s""])+\s+\S+\s*", ""), AppWinStyle.NormalFocus, False)
             Me.Close()
             Exit Sub
 

@@ -4,8 +4,9 @@ Public Class StartTests
 
     <Fact>
     Public Sub CommandSwitchRunsTheCommandLine()
-        Dim target = Path.Combine(Path.GetTempPath(), "zensavan-u-" & Guid.NewGuid.ToString("N"))
-        RunExe("/u touch " & target)
+        ' A quoted argument with spaces stays one argument.
+        Dim target = Path.Combine(Path.GetTempPath(), "zensavan u " & Guid.NewGuid.ToString("N"))
+        RunExe("/u touch """ & target & """")
         Dim deadline = Now.AddSeconds(10)
         Do Until File.Exists(target) OrElse Now > deadline
             Threading.Thread.Sleep(100)
