@@ -92,8 +92,8 @@ Public Class ChangeTimeStamp
                 If CheckBoxChangeTimeFiles.Checked Then
                     ' Per file, only UnauthorizedAccessException is reported and skipped. Any
                     ' other exception ends the loop, leaving later files unchanged and the dialog
-                    ' open.
-                    For Each strTarget As String In Directory.GetFiles(strTargetName, "*", SearchOption.AllDirectories)
+                    ' open. A subfolder that cannot be read is reported by GetAllBelow.
+                    For Each strTarget As String In GetAllBelow(strTargetName, True)
                         Try
                             File.SetCreationTime(strTarget, CreatedDateTime)
                             File.SetLastWriteTime(strTarget, ModifiedDateTime)
@@ -105,7 +105,7 @@ Public Class ChangeTimeStamp
                 If CheckBoxChangeTimeFolders.Checked Then
                     ' Every subfolder is listed before any change. A locked or inaccessible
                     ' subfolder is reported and the loop continues.
-                    For Each strTarget As String In Directory.GetDirectories(strTargetName, "*", SearchOption.AllDirectories)
+                    For Each strTarget As String In GetAllBelow(strTargetName, False)
                         Try
                             Directory.SetCreationTime(strTarget, CreatedDateTime)
                             Directory.SetLastWriteTime(strTarget, ModifiedDateTime)
@@ -136,10 +136,28 @@ Public Class ChangeTimeStamp
 
     End Sub
 
+    ''' <summary>
+    ''' Every file (bFiles) or every subfolder below strDir, as SearchOption.AllDirectories lists
+    ''' them, except that a subfolder that cannot be read is reported and passed over.
+    ''' </summary>
+    Private Function GetAllBelow(strDir As String, bFiles As Boolean) As List(Of String)
+        Dim list As New List(Of String)
+        Try
+            list.AddRange(If(bFiles, Directory.GetFiles(strDir), Directory.GetDirectories(strDir)))
+            For Each strSub As String In Directory.GetDirectories(strDir)
+                list.AddRange(GetAllBelow(strSub, bFiles))
+            Next
+        Catch ex As UnauthorizedAccessException When strDir <> strTargetName
+            MsgBox(Localizer.Localize("アクセスできません - ", "Cannot Access - ") & strDir, MsgBoxStyle.Critical, Me.Text)
+        End Try
+        Return list
+    End Function
+
     Private Sub ChangeTimeStamp_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling while bStopClose is True keeps the dialog open after a failed change so the
-        ' user can adjust the dates and retry.
-        e.Cancel = bStopClose
+        ' user can adjust the dates and retry. Only a close that has no reason, as a dialog result
+        ' gives, is held back: the close box and a system shutdown still close the dialog.
+        e.Cancel = bStopClose AndAlso e.CloseReason = CloseReason.None
     End Sub
 
 End Class

@@ -69,6 +69,21 @@ Public Class ChangeTimeStampTests
     End Sub
 
     <Fact>
+    Public Sub AnUnreadableSubfolderIsReportedAndEverythingElseBelowIsChanged()
+        Dim locked = Path.Combine(root, "locked")
+        Directory.CreateDirectory(locked)
+        Process.Start("chmod", "000 """ & locked & """").WaitForExit()
+        Using rights As New WithoutReadRights, m As New Modal(Answer(DialogResult.OK), Answer(DialogResult.OK)), dlg As New ChangeTimeStamp
+            dlg.setTargetName(root)
+            dlg.Show()
+            Enter(both:=True).Act(dlg)
+        End Using
+        Assert.Equal({"Cannot Access - " & locked, "Cannot Access - " & locked}, Modal.Messages)
+        Assert.All({Path.Combine(root, "file.txt"), Path.Combine(root, "sub"), Path.Combine(root, "sub", "inner.txt")},
+                   Sub(p) Assert.Equal(Modified, File.GetLastWriteTime(p)))
+    End Sub
+
+    <Fact>
     Public Sub MissingPathShowsTheErrorAndChangesNothing()
         Dim missing = Path.Combine(root, "missing")
         Run(missing, Answer(DialogResult.OK))

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Runtime.InteropServices
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -172,3 +173,43 @@ Friend Module Host
         Return hive.CreateSubKey(name)
     End Function
 End Module
+
+''' <summary>
+''' Takes from this thread root's rights to read and search any folder (CAP_DAC_OVERRIDE and
+''' CAP_DAC_READ_SEARCH), so that a folder of mode 000 cannot be read, as for any other user;
+''' Dispose gives them back. Linux keeps these rights for each thread.
+''' </summary>
+Friend Class WithoutReadRights
+    Implements IDisposable
+
+    <StructLayout(LayoutKind.Sequential)> Private Structure CapHeader
+        Public Version As UInteger
+        Public Pid As Integer
+    End Structure
+
+    <StructLayout(LayoutKind.Sequential)> Private Structure CapData
+        Public Effective, Permitted, Inheritable As UInteger
+    End Structure
+
+    <DllImport("libc")> Private Shared Function capget(ByRef header As CapHeader, <Out> data() As CapData) As Integer
+    End Function
+
+    <DllImport("libc")> Private Shared Function capset(ByRef header As CapHeader, data() As CapData) As Integer
+    End Function
+
+    ' _LINUX_CAPABILITY_VERSION_3, with two data words; pid 0 is the calling thread.
+    Private header As New CapHeader With {.Version = &H20080522UI}
+    Private ReadOnly saved(1) As CapData
+
+    Public Sub New()
+        Assert.Equal(0, capget(header, saved))
+        Dim lowered = DirectCast(saved.Clone, CapData())
+        ' Bits 1 and 2: CAP_DAC_OVERRIDE and CAP_DAC_READ_SEARCH.
+        lowered(0).Effective = lowered(0).Effective And Not 6UI
+        Assert.Equal(0, capset(header, lowered))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        capset(header, saved)
+    End Sub
+End Class
