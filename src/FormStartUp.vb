@@ -40,6 +40,7 @@ Public Class FormStartUp
                 Dim dlg As New ChangeTimeStamp
                 dlg.setTargetName(System.Environment.GetCommandLineArgs()(2))
                 dlg.ShowDialog()
+                dlg.Dispose()
             End If
             ' Each action switch closes and exits here, so the main window never opens.
             Me.Close()
