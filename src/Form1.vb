@@ -365,9 +365,10 @@ Public Class Form1
 
 #Region "ボタンクリック"
     ' キーの文字列比較関数
+    ' Case is ignored, as in registry value names.
     Private Function lvHasKey(ByVal lv As ListView, ByVal key As String)
         For Each lvitem As ListViewItem In lv.Items
-            If lvitem.Text = key Then
+            If String.Compare(lvitem.Text, key, True) = 0 Then
                 Return True
             End If
         Next
@@ -405,9 +406,10 @@ Public Class Form1
         ed.TextBoxName.Text = lv.SelectedItems.Item(0).Text
         ed.TextBoxCmdLine.Text = lv.SelectedItems.Item(0).SubItems(1).Text
         Do While DialogResult.OK = ed.ShowDialog()
-            ' The current name is tested first, so keeping the name does not collide with the item
-            ' itself in lvHasKey.
-            If ed.TextBoxName.Text = lv.SelectedItems.Item(0).Text Then
+            ' The current name is tested first, ignoring case, so keeping the name, or changing
+            ' only its case, does not collide with the item itself in lvHasKey.
+            If String.Compare(ed.TextBoxName.Text, lv.SelectedItems.Item(0).Text, True) = 0 Then
+                lv.SelectedItems.Item(0).Text = ed.TextBoxName.Text
                 lv.SelectedItems.Item(0).SubItems(1).Text = ed.TextBoxCmdLine.Text
                 Dim ts As TabStatus
                 ts = CType(tb.Tag, TabStatus)
@@ -541,8 +543,8 @@ Public Class Form1
 #Region "その他"
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
         Try
-            ' The relative name resolves against the current directory, not the program folder.
-            System.Diagnostics.Process.Start("ZensaVan.txt")
+            ' The manual lies in the program folder, whatever the current directory.
+            System.Diagnostics.Process.Start(System.IO.Path.Combine(Application.StartupPath, "ZensaVan.txt"))
         Catch ex As Exception
             MsgBox("ZensaVan.txtを開けません。", MsgBoxStyle.Critical, "説明書を開く")
         End Try
@@ -641,9 +643,8 @@ Public Class Form1
                         regkey = _
                             Microsoft.Win32.Registry.ClassesRoot.CreateSubKey( _
                                 "Folder\Shell")
-                        ' DeleteSubKeyTree throws when the subkey does not exist; the empty Catch
-                        ' below swallows that, so clearing an unset entry does nothing.
-                        regkey.DeleteSubKeyTree("MeldetraCmdPromptP")
+                        ' Clearing an unset entry does nothing.
+                        regkey.DeleteSubKeyTree("MeldetraCmdPromptP", False)
                         regkey.Close()
                     End If
                 Catch ex As Exception
@@ -668,7 +669,7 @@ Public Class Form1
                         regkey = _
                             Microsoft.Win32.Registry.ClassesRoot.CreateSubKey( _
                                 "Folder\Shell")
-                        regkey.DeleteSubKeyTree("MeldetraCmdPrompt3P")
+                        regkey.DeleteSubKeyTree("MeldetraCmdPrompt3P", False)
                         regkey.Close()
                     End If
                 Catch ex As Exception
@@ -803,8 +804,6 @@ Public Class Form1
 
             shc.TargetPath = filepath               ' ショートカットのリンク先
             shc.Arguments = strCmdOption            ' 引数
-            ' ButtonHelp opens ZensaVan.txt by a relative path, so a shortcut started from the
-            ' program folder can find it.
             shc.WorkingDirectory = Application.StartupPath  ' 作業フォルダ
             shc.Hotkey = "" ' ショートカット キー
             shc.WindowStyle = 1                     ' 表示モード（1:通常の大きさのウインドウ、3:最大化のウインドウ、7:最小化のウインドウ）

@@ -227,11 +227,11 @@ Public Class FormMainWindow
     End Sub
 
     ''' <summary>
-    ''' Exact text match on item names; returns a boxed Boolean.
+    ''' Match on item names, ignoring case as registry value names do; returns a boxed Boolean.
     ''' </summary>
     Private Function lvHasKey(lv As ListView, key As String)
         For Each lvi As ListViewItem In lv.Items
-            If (lvi.Text = key) Then
+            If (String.Compare(lvi.Text, key, True) = 0) Then
                 Return True
             End If
         Next
@@ -267,9 +267,10 @@ Public Class FormMainWindow
         adb.TextBoxName.Text = lv.SelectedItems(0).Text
         adb.TextBoxCmdLine.Text = lv.SelectedItems(0).SubItems(1).Text
         Do While (System.Windows.Forms.DialogResult.OK = adb.ShowDialog)
-            ' An unchanged name only updates the command. This check must come first, because
-            ' lvHasKey would find the item itself and report a duplicate.
-            If (adb.TextBoxName.Text = lv.SelectedItems(0).Text) Then
+            ' A name unchanged but for its case only updates the item. This check must come
+            ' first, because lvHasKey would find the item itself and report a duplicate.
+            If (String.Compare(adb.TextBoxName.Text, lv.SelectedItems(0).Text, True) = 0) Then
+                lv.SelectedItems(0).Text = adb.TextBoxName.Text
                 lv.SelectedItems(0).SubItems(1).Text = adb.TextBoxCmdLine.Text
                 DirectCast(tb.Tag, TabStatus).changed = True
                 Exit Do
@@ -393,9 +394,8 @@ Public Class FormMainWindow
 
     Private Sub ButtonHelp_Click(sender As Object, e As System.EventArgs) Handles ButtonHelp.Click
         Try
-            ' A relative path, so it resolves against the current working directory, not the
-            ' program folder.
-            Process.Start("ZensaVan.chm")
+            ' The help file lies in the program folder, whatever the working directory.
+            Process.Start(IO.Path.Combine(Application.StartupPath, "ZensaVan.chm"))
         Catch ex As Exception
             MsgBox(Localizer.Localize("ZensaVan.chmを開けません。", "Cannot open - ZensaVan.chm"), MsgBoxStyle.Critical, Localizer.Localize("ヘルプを開く", "Help"))
         End Try
@@ -487,10 +487,10 @@ Public Class FormMainWindow
                         keyc.Close()
                         key.Close()
                     Else
-                        ' Unchecking removes the whole verb subtree. If it is already absent,
-                        ' DeleteSubKeyTree throws, and the empty Catch treats that as done.
+                        ' Unchecking removes the whole verb subtree, and does nothing where it is
+                        ' already absent.
                         key = Registry.ClassesRoot.CreateSubKey("Folder\Shell")
-                        key.DeleteSubKeyTree("MeldetraCmdPromptP")
+                        key.DeleteSubKeyTree("MeldetraCmdPromptP", False)
                         key.Close()
                     End If
                 Catch ex As Exception
@@ -510,7 +510,7 @@ Public Class FormMainWindow
                         key.Close()
                     Else
                         key = Registry.ClassesRoot.CreateSubKey("Folder\Shell")
-                        key.DeleteSubKeyTree("MeldetraCmdPrompt3P")
+                        key.DeleteSubKeyTree("MeldetraCmdPrompt3P", False)
                         key.Close()
                     End If
                 Catch ex As Exception
@@ -530,7 +530,7 @@ Public Class FormMainWindow
                         key.Close()
                     Else
                         key = Registry.ClassesRoot.CreateSubKey("*\Shell")
-                        key.DeleteSubKeyTree("MeldetraTimeStamp")
+                        key.DeleteSubKeyTree("MeldetraTimeStamp", False)
                         key.Close()
                     End If
                 Catch ex As Exception
@@ -550,7 +550,7 @@ Public Class FormMainWindow
                         key.Close()
                     Else
                         key = Registry.ClassesRoot.CreateSubKey("Folder\Shell")
-                        key.DeleteSubKeyTree("MeldetraTimeStamp")
+                        key.DeleteSubKeyTree("MeldetraTimeStamp", False)
                         key.Close()
                     End If
                 Catch ex As Exception
