@@ -1,13 +1,3 @@
-Imports Microsoft.Win32
-
-Class TabStatus
-    Public tab As TabPage
-    Public TabListView As ListView
-    Public hive As RegistryKey
-    Public regsubkeyname As String
-    Public changed As Boolean
-End Class
-
 Public Class Localizer
 
     ''' <summary>
