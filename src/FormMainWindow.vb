@@ -6,8 +6,8 @@ Public Class FormMainWindow
     Const strBetaVerEn As String = "" ''' α or β or RC version string en-us
 
     ''' <summary>
-    ''' Set True only at the end of Form1_Load. The shutdown, reboot and logoff handlers reset it
-    ''' before Close so FormClosing does not show the quit prompt.
+    ''' Set True only at the end of FormMainWindow_Load. The shutdown, reboot and logoff handlers
+    ''' reset it before Close so FormClosing does not show the quit prompt.
     ''' </summary>
     Dim bCloseCheck As Boolean = False
 
@@ -25,7 +25,7 @@ Public Class FormMainWindow
         EWX_FORCEIFHUNG = 16
     End Enum
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormMainWindow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ''' Windows 7以前のOSはmsconfig.exeを起動
         If (Environment.OSVersion.Version.Major * 100 + Environment.OSVersion.Version.Minor <= 601) Then
@@ -217,7 +217,7 @@ Public Class FormMainWindow
         Me.Close()
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormMainWindow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Asks on every close once loading has finished, whether or not anything is unsaved.
         If (bCloseCheck = True) Then
             If (MsgBox(Localizer.Localize("終了してもよろしいですか?", "Are you sure you want to quit?"), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, Me.Text) <> MsgBoxResult.Ok) Then
@@ -401,7 +401,7 @@ Public Class FormMainWindow
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
+    Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
         Dim changed As Boolean = False
         ' Separate Ifs make every save run; an Or chain could skip later tabs. The final message
         ' only says whether any tab wrote.
