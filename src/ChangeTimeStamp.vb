@@ -71,8 +71,8 @@ Public Class ChangeTimeStamp
         Try
             ' Rejoins the two controls into one time. A value outside the file-time range makes
             ' the setters throw ArgumentOutOfRangeException, handled below.
-            Dim CreatedDateTime As DateTime = CDate(dtpCreateFileTime.Value.AddMilliseconds(CDbl(nudCreateFileTime.Value)))
-            Dim ModifiedDateTime As DateTime = CDate(dtpTimeStamp.Value.AddMilliseconds(CDbl(nudTimeStamp.Value)))
+            Dim CreatedDateTime As DateTime = dtpCreateFileTime.Value.AddMilliseconds(nudCreateFileTime.Value)
+            Dim ModifiedDateTime As DateTime = dtpTimeStamp.Value.AddMilliseconds(nudTimeStamp.Value)
 
             If Not bTypeDir Then
                 File.SetCreationTime(strTargetName, CreatedDateTime)

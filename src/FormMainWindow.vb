@@ -190,7 +190,7 @@ Public Class FormMainWindow
 
         ' FileMajorPart is shifted down by 8, and the minor and build parts are joined with no
         ' dot. For example, file version 9.2.5 shows "version 1.25".
-        Me.LabelVersionString.Text = "version " & CInt(VI.FileMajorPart - 8) & "." & VI.FileMinorPart & VI.FileBuildPart & Localizer.Localize(strBetaVer, strBetaVerEn)
+        Me.LabelVersionString.Text = "version " & (VI.FileMajorPart - 8) & "." & VI.FileMinorPart & VI.FileBuildPart & Localizer.Localize(strBetaVer, strBetaVerEn)
         Me.LabelCopyrightString.Text = VI.LegalCopyright
         Me.AboutBox1.Text = Localizer.Localize("　このプログラムはWindowsの環境設定を変更することを主な目的としています。元に戻せるかどうか不安な方は、重要なデータやレジストリのバックアップを取ってからご使用下さい。バックアップは専用のツールやWindows付属のツールをお使い下さい。" & vbNewLine &
                                    "　このプログラムはフリーソフトです。営利・非営利目的に関わらず無償で使用できますが、このプログラムを使用した際に何か障害が発生しても、当方では一切責任を負いませんのであらかじめご了承下さい。" & vbNewLine &
