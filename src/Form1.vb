@@ -181,8 +181,8 @@ Public Class Form1
                 Exit Sub
             ElseIf String.Compare(Environment.GetCommandLineArgs(1), "/u", True) = 0 Then
                 ' Takes the command line after the program and "/u" as it was given, quotes
-                ' included. The context menu entry written at 585 comes back through here as
-                ' /u CMD.EXE /K PUSHD "folder".
+                ' included. The context menu entry written by OtherTabSave comes back through here
+                ' as /u CMD.EXE /K PUSHD "folder".
                 ' Shell starts the command with this process's token and returns at once, so the
                 ' console gets the same rights as this program.
                 Shell(System.Text.RegularExpressions.Regex.Replace(Environment.CommandLine, "^\s*(""[^""]*""|[^\s""])+\s+\S+\s*", ""), AppWinStyle.NormalFocus)
